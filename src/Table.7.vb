@@ -6,7 +6,7 @@ Partial Public Class Table
     ''' its suit. Jokers (50 to 52) beat spades (38 to 49), spades beat the led suit, and a card
     ''' outside the led suit and outside spades can never win.
     ''' </summary>
-    Private Function GetTrickWinner() As ModVarsSetUp.Players
+    Friend Shared Function GetTrickWinner() As ModVarsSetUp.Players
         ' Returned only if nothing below matches. That happens, for example, when the led suit is
         ' none of diamonds, clubs or hearts and no spade or joker was played.
         GetTrickWinner = ModVarsSetUp.Players.NoPlayer    'Default to no player winning

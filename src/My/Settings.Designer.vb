@@ -44,6 +44,102 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("South")>  _
+        Public Property Sname() As String
+            Get
+                Return CType(Me("Sname"),String)
+            End Get
+            Set
+                Me("Sname") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("West")>  _
+        Public Property Wname() As String
+            Get
+                Return CType(Me("Wname"),String)
+            End Get
+            Set
+                Me("Wname") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("North")>  _
+        Public Property Nname() As String
+            Get
+                Return CType(Me("Nname"),String)
+            End Get
+            Set
+                Me("Nname") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("East")>  _
+        Public Property Ename() As String
+            Get
+                Return CType(Me("Ename"),String)
+            End Get
+            Set
+                Me("Ename") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property NGWPlayer() As Integer
+            Get
+                Return CType(Me("NGWPlayer"),Integer)
+            End Get
+            Set
+                Me("NGWPlayer") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("0")>  _
+        Public Property NGWOpps() As Integer
+            Get
+                Return CType(Me("NGWOpps"),Integer)
+            End Get
+            Set
+                Me("NGWOpps") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("500")>  _
+        Public Property Speed() As Integer
+            Get
+                Return CType(Me("Speed"),Integer)
+            End Get
+            Set
+                Me("Speed") = value
+            End Set
+        End Property
+        
+        <Global.System.Configuration.UserScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("False")>  _
+        Public Property Registered() As Boolean
+            Get
+                Return CType(Me("Registered"),Boolean)
+            End Get
+            Set
+                Me("Registered") = value
+            End Set
+        End Property
     End Class
 End Namespace
 
