@@ -4,13 +4,16 @@ Imports System.Reflection
 ''' Plays the person's part while the program runs: a timer on the program's thread finds each
 ''' dialog the program shows and answers it through the handler the test gave for its title,
 ''' with the clicks and typing a person would use. The Register reminder is always closed with
-''' its button, as every start passes it. Throwing GameStopped from a handler unwinds the game.
+''' its button, as every start passes it. The game is stopped by throwing GameStopped from the
+''' timer while no dialog is open: under Mono an exception that leaves a modal loop breaks every
+''' later dialog, so a handler's failure puts its dialog away and is thrown there too.
 ''' </summary>
 Friend Class Person
     Implements IDisposable
 
-    Private WithEvents Clock As New Timer With {.Interval = 20}
-    Private Busy As Boolean
+    Private Clock As Timer
+    Private Busy, Stopping As Boolean
+    Private Failure As Exception
     Private ReadOnly Handlers As New Dictionary(Of String, Action(Of Form))
     ' Called on each tick while no dialog is open, with the table.
     Public AtTable As Action(Of Table)
@@ -20,6 +23,13 @@ Friend Class Person
         Settings.Speed = 0
         GameStarted = False
         Answer("Joker Spades - Unregistered Version", Sub(f) ClickButton(f, "Continue"))
+        StartClock()
+    End Sub
+
+    ' Mono's timer never ticks again once an exception has left it, so each throw starts a new one.
+    Private Sub StartClock()
+        Clock = New Timer With {.Interval = 20}
+        AddHandler Clock.Tick, AddressOf Clock_Tick
         Clock.Start()
     End Sub
 
@@ -45,17 +55,39 @@ Friend Class Person
         Handlers(Title) = Handler
     End Sub
 
-    Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Clock.Tick
+    ''' <summary>Stops the game with GameStopped as soon as no dialog is open.</summary>
+    Public Sub StopGame()
+        Stopping = True
+    End Sub
+
+    Private Sub Clock_Tick(ByVal sender As Object, ByVal e As EventArgs)
         If Busy Then Return
         Busy = True
         Try
             Dim Dialogs = Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Visible And Not TypeOf f Is Table).ToList()
             For Each Dialog As Form In Dialogs
                 Seen.Add(Dialog.Text)
-                If Not Handlers.ContainsKey(Dialog.Text) Then Throw New InvalidOperationException("No answer for " & Dialog.Text)
-                Handlers(Dialog.Text)(Dialog)
+                Try
+                    Handlers(Dialog.Text)(Dialog)
+                Catch ex As Exception
+                    If Failure Is Nothing Then Failure = New Exception("Answering " & Dialog.Text, ex)
+                    ModMessagMsgBox.Message = 0
+                    Dialog.Dispose()
+                End Try
             Next
-            If Dialogs.Count = 0 AndAlso AtTable IsNot Nothing AndAlso Table.Visible Then AtTable(Table)
+            If Dialogs.Count = 0 Then
+                Try
+                    If Failure IsNot Nothing Then Throw Failure
+                    If Stopping Then Throw New GameStopped()
+                    If AtTable IsNot Nothing AndAlso Table.Visible Then AtTable(Table)
+                Catch
+                    Failure = Nothing
+                    Stopping = False
+                    Clock.Stop()
+                    StartClock()
+                    Throw
+                End Try
+            End If
         Finally
             Busy = False
         End Try
@@ -97,6 +129,7 @@ Friend Class Person
     ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
         Clock.Stop()
+        If Failure IsNot Nothing Then Throw Failure
         For Each Open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             Open.Dispose()
         Next

@@ -37,4 +37,67 @@ Public Class StartTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub OptionsNamesShowOnTheirLabelsAndAreKept()
+        Using P As New Person()
+            Dim T As Table = P.OpenTable()
+            Dim Items = {T.EnterYourNameToolStripMenuItem, T.EnterWestNameToolStripMenuItem, T.EnterNorthNameToolStripMenuItem, T.EnterEastNameToolStripMenuItem}
+            Dim Titles = {"Your Name", "West's Name", "North's Name", "East's Name"}
+            Dim Labels = {T.LblSname, T.LblWname, T.LblNname, T.LblEname}
+            Dim Names = {"Ann", "Bob", "Cy", "Di"}
+            For i As Integer = 0 To 3
+                Dim Typed As String = Names(i)
+                P.Answer(Titles(i), Sub(f)
+                                        Person.Controls(Of TextBox)(f).Single().Text = Typed
+                                        Person.ClickButton(f, "OK")
+                                    End Sub)
+                Items(i).PerformClick()
+                Assert.Equal(Typed, Labels(i).Text)
+            Next
+            ' Saved: a fresh read of the stored settings has them.
+            Person.Settings.Reload()
+            Assert.Equal(Names, {Person.Settings.Sname, Person.Settings.Wname, Person.Settings.Nname, Person.Settings.Ename})
+            P.Answer("Games won statistics", Sub(f)
+                                                 Assert.StartsWith("Ann your team", CType(f, MessageForm).LblText.Text)
+                                                 Person.ClickButton(f, "Right")
+                                             End Sub)
+            T.GamesWonToolStripMenuItem.PerformClick()
+            Person.Settings.Reset()
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub HelpShowsTheRulesAndClosesBackToTheTable()
+        Using P As New Person()
+            Dim T As Table = P.OpenTable()
+            P.Answer("Joker Spades Help", Sub(f)
+                                              Dim Rules As TextBox = CType(f, Help1).TxtRules
+                                              Assert.True(Rules.ReadOnly)
+                                              Assert.Equal(Joker_SpadesII.My.Resources.Spades, Rules.Text)
+                                              Assert.Contains("Double Nil", Rules.Text)
+                                              Person.ClickButton(f, "Close")
+                                          End Sub)
+            T.JokerSpadesHelpToolStripMenuItem.PerformClick()
+            Assert.Contains("Joker Spades Help", P.Seen)
+            Assert.True(T.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTheProgramsNameAndVersion()
+        Dim Program As Reflection.Assembly = GetType(Table).Assembly
+        Dim Product As String = Program.GetCustomAttributes(GetType(Reflection.AssemblyProductAttribute), False).Cast(Of Reflection.AssemblyProductAttribute)().Single().Product
+        Using P As New Person()
+            Dim T As Table = P.OpenTable()
+            P.Answer("About Joker Spades II", Sub(f)
+                                                  Dim About As AboutBox1 = CType(f, AboutBox1)
+                                                  Assert.Equal(Product, About.LabelProductName.Text)
+                                                  Assert.Equal("Version " & Program.GetName().Version.ToString(), About.LabelVersion.Text)
+                                                  Person.ClickButton(f, "OK")
+                                              End Sub)
+            T.AboutToolStripMenuItem.PerformClick()
+            Assert.Contains("About Joker Spades II", P.Seen)
+        End Using
+    End Sub
+
 End Class
