@@ -240,4 +240,97 @@ Public Class GameTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AWinIsRecordedAndPlayDealsANewGame()
+        Using P As New Person()
+            P.OpenTable()
+            Dim Won As Integer = Person.Settings.NGWPlayer
+            Dealer = Players.South
+            RoundNumber = 4
+            GameScore(1) = 480
+            GameScore(2) = 300
+            LayOutHand({3, 3, 2, 3}, {3, 4, 2, 4}, {False, False, False, False})
+            P.Answer("Congratulations!", Sub(f) Person.ClickButton(f, "Play"))
+            StopWhenAskedToBid(P)
+            Assert.Throws(Of GameStopped)(Sub() Person.Run("CheckBidScores"))
+            Assert.Contains("Congratulations!", P.Seen)
+            Assert.Equal(Won + 1, Person.Settings.NGWPlayer)
+            Person.Settings.Reload()
+            Assert.Equal(Won + 1, Person.Settings.NGWPlayer)
+            Assert.Equal({0, 0, 0}, GameScore)
+            Assert.Equal(1, RoundNumber)
+            Assert.Equal("Game Score", Person.Table.LblYourScore.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub NewGameDuringAGameAsksBeforeDealingAgain()
+        Using P As New Person()
+            Dim T As Table = P.OpenTable()
+            LayOutHand({2, 3, 4, 1}, {0, 0, 0, 0}, {False, False, False, False})
+            GameScore(1) = 120
+            GameScore(2) = 0
+            RoundNumber = 3
+            P.Answer("Abandon current game?", Sub(f) Person.ClickButton(f, "No"))
+            T.NewGameToolStripMenuItem1.PerformClick()
+            Assert.Equal({0, 120, 0}, GameScore)
+            Assert.Equal(3, RoundNumber)
+            Assert.Equal(52, Person.Hand(Players.NoPlayer).Count)
+
+            P.Answer("Abandon current game?", Sub(f) Person.ClickButton(f, "Yes"))
+            StopWhenAskedToBid(P)
+            Assert.Throws(Of GameStopped)(Sub() T.NewGameToolStripMenuItem1.PerformClick())
+            Assert.Equal({0, 0, 0}, GameScore)
+            Assert.Equal(1, RoundNumber)
+            Assert.Equal(13, Person.Hand(Players.South).Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExitDuringAGameAsksAndNoKeepsTheProgram()
+        Using P As New Person()
+            Dim T As Table = P.OpenTable()
+            GameStarted = True
+            P.Answer("Really Leave?", Sub(f) Person.ClickButton(f, "No"))
+            T.ExitToolStripMenuItem1.PerformClick()
+            Assert.Contains("Really Leave?", P.Seen)
+            Assert.True(T.Visible)
+            Assert.True(GameStarted)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub GamesWonShowsBothSidesWins()
+        Using P As New Person()
+            Dim T As Table = P.OpenTable()
+            Person.Settings.NGWPlayer = 3
+            Person.Settings.NGWOpps = 5
+            Dim Shown As String = Nothing
+            P.Answer("Games won statistics", Sub(f)
+                                                 Shown = CType(f, MessageForm).LblText.Text
+                                                 Person.ClickButton(f, "Right")
+                                             End Sub)
+            T.GamesWonToolStripMenuItem.PerformClick()
+            Assert.Equal(Person.Settings.Sname & " your team have won 3 against their team score of wins with 5.", Shown)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DeleteStatisticsAsksAndYesPutsBothCountsToZero()
+        Using P As New Person()
+            Dim T As Table = P.OpenTable()
+            Person.Settings.NGWPlayer = 3
+            Person.Settings.NGWOpps = 5
+            Person.Settings.Save()
+            P.Answer("Delete all statistics?", Sub(f) Person.ClickButton(f, "No"))
+            T.DeleteStatisticsToolStripMenuItem.PerformClick()
+            Assert.Equal({3, 5}, {Person.Settings.NGWPlayer, Person.Settings.NGWOpps})
+
+            P.Answer("Delete all statistics?", Sub(f) Person.ClickButton(f, "Yes"))
+            T.DeleteStatisticsToolStripMenuItem.PerformClick()
+            Person.Settings.Reload()
+            Assert.Equal({0, 0}, {Person.Settings.NGWPlayer, Person.Settings.NGWOpps})
+        End Using
+    End Sub
+
 End Class
