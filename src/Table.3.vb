@@ -432,7 +432,7 @@ Partial Public Class Table
         StatusArea.Clear()
         PlayShuffle()
         PlacePackDeal()
-        UpdateStatus(My.Settings.Sname & "Shuffling and dealing the cards. 13 cards each.", 1)
+        UpdateStatus(My.Settings.Sname & " Shuffling and dealing the cards. 13 cards each.", 1)
         GetDealer()
         GameStarted = True
 

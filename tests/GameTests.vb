@@ -47,6 +47,7 @@ Public Class GameTests
                                                   Dim DealerLabels = {T.LblDealerS, T.LblDealerW, T.LblDealerN, T.LblDealerE}
                                                   Assert.Equal({DealerLabels(Dealer - 1)}, DealerLabels.Where(Function(l) l.Visible))
                                                   Assert.Equal(NextSeat(Dealer), PlayingFirst)
+                                                  Assert.Contains(Name(Players.South) & " Shuffling and dealing the cards. 13 cards each.", T.StatusArea.Lines)
                                                   Person.ClickButton(f, "See Cards")
                                               End Sub
             P.Answer(AskBid, SeeCards)
