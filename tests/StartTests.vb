@@ -67,6 +67,31 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub OptionsYourNameAloneKeepsTheOtherNamesAtTheirDefaults()
+        ' A new user: the settings file that Reset writes is removed, so every setting holds its
+        ' default value.
+        Person.Settings.Reset()
+        Dim Stored As String = Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData)
+        For Each Company As String In IO.Directory.GetDirectories(Stored)
+            For Each Folder As String In IO.Directory.GetDirectories(Company, GetType(StartTests).Assembly.GetName().Name & "_*")
+                IO.Directory.Delete(Folder, True)
+            Next
+        Next
+        Person.Settings.Reload()
+        Using P As New Person()
+            Dim T As Table = P.OpenTable()
+            P.Answer("Your Name", Sub(f)
+                                      Person.Controls(Of TextBox)(f).Single().Text = "Bea"
+                                      Person.ClickButton(f, "OK")
+                                  End Sub)
+            T.EnterYourNameToolStripMenuItem.PerformClick()
+            Person.Settings.Reload()
+            Assert.Equal({"Bea", "West", "North", "East"}, {Person.Settings.Sname, Person.Settings.Wname, Person.Settings.Nname, Person.Settings.Ename})
+            Person.Settings.Reset()
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub HelpShowsTheRulesAndClosesBackToTheTable()
         Using P As New Person()
             Dim T As Table = P.OpenTable()
