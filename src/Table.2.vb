@@ -8,6 +8,7 @@ Partial Public Class Table
         Dim lgBrush As New System.Drawing.Drawing2D.LinearGradientBrush( _
          New Point(0, 0), New Point(Width, 23), Color.BurlyWood, Color.DarkGoldenrod)
         g.FillRectangle(lgBrush, ClientRectangle)
+        lgBrush.Dispose()
         ' The green square is drawn after the background so it stays visible on top of it.
         e.Graphics.FillRectangle(Brushes.Green, 250, 150, 200, 200)
 
@@ -66,9 +67,9 @@ Partial Public Class Table
     Private Sub EnterYourNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterYourNameToolStripMenuItem.Click
         Dim Name As String
 
-        ' Whatever InputBox returns is stored unchecked, including the empty string it gives on
-        ' Cancel.
+        ' InputBox gives the empty string on Cancel, which leaves the stored name as it is.
         Name = InputBox("Please enter your name here", "Your Name")
+        If Name = "" Then Exit Sub
 
         ' The setting is saved first, so the label shows the stored value, and the name is kept
         ' for the next run.
@@ -82,6 +83,7 @@ Partial Public Class Table
         Dim Name As String
 
         Name = InputBox("Please enter West's name here", "West's Name")
+        If Name = "" Then Exit Sub
 
         My.Settings.Wname = Name
         My.Settings.Save()
@@ -91,6 +93,7 @@ Partial Public Class Table
         Dim Name As String
 
         Name = InputBox("Please enter North's name here", "North's Name")
+        If Name = "" Then Exit Sub
 
         My.Settings.Nname = Name
         My.Settings.Save()
@@ -100,6 +103,7 @@ Partial Public Class Table
         Dim Name As String
 
         Name = InputBox("Please enter East's name here", "East's Name")
+        If Name = "" Then Exit Sub
 
         My.Settings.Ename = Name
         My.Settings.Save()

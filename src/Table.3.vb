@@ -58,6 +58,7 @@ Partial Public Class Table
                 ' and draw a fresh dealer.
                 GameStarted = False
                 DealNewRound()
+                Exit Sub
             Else
                 Exit Sub
             End If
@@ -100,6 +101,8 @@ Partial Public Class Table
         Else
             If Validate_PlayerCard(pics, StartCard, LastCard) Then
                 CardValidated = True
+                ' The turn ends here, so a second card clicked while this one moves is ignored.
+                PlayersTurn = False
                 ' Moving the card off SouthPos keeps SortSouth from restacking it, so the call
                 ' below closes up the rest of the hand.
                 Cards(pics).Position = Where.Deck

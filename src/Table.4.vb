@@ -392,12 +392,13 @@ Partial Public Class Table
         ' as the checks below assume. South, the person, is 1.
         BidMade(Who) = TheBid
 
-        ' The candidate is kept only when its own computed bid is 2 or less. BidMade still holds
-        ' that computed value, not 0.
+        ' The candidate is kept only when its own computed bid is 2 or less, and its bid is then
+        ' 0.
         If Who = Players.West Then
             If DoubleNil(2) Then 'Players.West = West location index.  This is the computer who holds seat West
                 If BidMade(2) <= 2 Then 'This brakes it down so that I am not playing double Nil all the time. 
                     DoubleNil(2) = True
+                    BidMade(2) = 0
                 Else
                     DoubleNil(2) = False
                 End If
@@ -407,6 +408,7 @@ Partial Public Class Table
             If DoubleNil(3) Then 'Players.North = north location index.  This is the computer who holds seat North
                 If BidMade(3) <= 2 Then 'This brakes it down so that I am not playing double Nil all the time. 
                     DoubleNil(3) = True
+                    BidMade(3) = 0
                 Else
                     DoubleNil(3) = False
                 End If
@@ -416,6 +418,7 @@ Partial Public Class Table
             If DoubleNil(4) Then 'Players.East = east location index.  This is the computer who holds seat East
                 If BidMade(4) <= 2 Then 'This brakes it down so that I am not playing double Nil all the time. 
                     DoubleNil(4) = True
+                    BidMade(4) = 0
                 Else
                     DoubleNil(4) = False
                 End If

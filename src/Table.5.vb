@@ -822,12 +822,10 @@ Partial Public Class Table
             End If
             ' can not play his suit and still not beat them all
             ' this is why he plays if has only one suit
-            If Cards(StartCard).Suit <> Suits.Spades And Cards(SecondCard).Suit = Suits.Spades Or _
-                Cards(ThirdCard).Suit = Suits.Spades Then
-                ' And binds tighter than Or, so this runs when (the led card is not a spade and
-                ' the second card is a spade) or the third card is a spade, whatever suit was led.
-                ' In either case a card of the led suit cannot win, so the highest of that suit is
-                ' shed.
+            If Cards(StartCard).Suit <> Suits.Spades And (Cards(SecondCard).Suit = Suits.Spades Or _
+                Cards(ThirdCard).Suit = Suits.Spades) Then
+                ' A suit other than spades was led and the second or third card is a spade, so a
+                ' card of the led suit cannot win and the highest of that suit is shed.
                 TheCard = GethighestCardHandSuit(Who, StartSuit)
                 If TheCard > 0 Then
                     CardFourFound(Who, TheCard)

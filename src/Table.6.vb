@@ -114,9 +114,9 @@ Partial Public Class Table
                 'start suit is not spades, third card was spades
                 If Winner = PlayingThird Then 'they are winning
                     If StartSuit <> Suits.Spades And ThirdSuit = Suits.Spades Then
-                        CardNum = GethighestCardHandSuit(Who, StartSuit)
-                        If CardNum > 0 Then 'we don't get higher start suit card ever but you never know
-                            CardFourFound(Who, CardNum) 'let's see if there is winning start card
+                        CardNum = LowestCardSuit(Who, StartSuit)
+                        If CardNum > 0 Then 'no start suit card can beat the spade
+                            CardFourFound(Who, CardNum) 'so the lowest one is thrown
                             Exit Sub
                         End If
                     End If

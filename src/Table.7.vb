@@ -130,42 +130,41 @@ Partial Public Class Table
     Private Sub CheckBidScores()
 
         ' Double nil is worth 200 if the player took no tricks and costs 200 if they took any.
-        ' HandScore is assigned rather than added, so these blocks must run before the team
-        ' result, which adds onto it.
+        ' Each nil result and the team result add onto HandScore, which the deal set to 0.
         If ModVarsSetUp.DoubleNil(1) = True Then
             If ModVarsSetUp.Tricks(1) = 0 Then
                 ModVarsSetUp.GameScore(1) += 200
-                ModVarsSetUp.HandScore(1) = 200
+                ModVarsSetUp.HandScore(1) += 200
             Else
                 ModVarsSetUp.GameScore(1) -= 200
-                ModVarsSetUp.HandScore(1) = -200
+                ModVarsSetUp.HandScore(1) -= 200
             End If
         End If
         If ModVarsSetUp.DoubleNil(3) = True Then
             If ModVarsSetUp.Tricks(3) = 0 Then
                 ModVarsSetUp.GameScore(1) += 200
-                ModVarsSetUp.HandScore(1) = 200
+                ModVarsSetUp.HandScore(1) += 200
             Else
                 ModVarsSetUp.GameScore(1) -= 200
-                ModVarsSetUp.HandScore(1) = -200
+                ModVarsSetUp.HandScore(1) -= 200
             End If
         End If
         If ModVarsSetUp.DoubleNil(2) = True Then
             If ModVarsSetUp.Tricks(2) = 0 Then
                 ModVarsSetUp.GameScore(2) += 200
-                ModVarsSetUp.HandScore(2) = 200
+                ModVarsSetUp.HandScore(2) += 200
             Else
                 ModVarsSetUp.GameScore(2) -= 200
-                ModVarsSetUp.HandScore(2) = -200
+                ModVarsSetUp.HandScore(2) -= 200
             End If
         End If
         If ModVarsSetUp.DoubleNil(4) = True Then
             If ModVarsSetUp.Tricks(4) = 0 Then
                 ModVarsSetUp.GameScore(2) += 200
-                ModVarsSetUp.HandScore(2) = 200
+                ModVarsSetUp.HandScore(2) += 200
             Else
                 ModVarsSetUp.GameScore(2) -= 200
-                ModVarsSetUp.HandScore(2) = -200
+                ModVarsSetUp.HandScore(2) -= 200
             End If
         End If
 
@@ -174,37 +173,37 @@ Partial Public Class Table
         If ModVarsSetUp.DoubleNil(1) = False And ModVarsSetUp.BidMade(1) = 0 Then
             If ModVarsSetUp.Tricks(1) = 0 Then
                 ModVarsSetUp.GameScore(1) += 100
-                ModVarsSetUp.HandScore(1) = 100
+                ModVarsSetUp.HandScore(1) += 100
             Else
                 ModVarsSetUp.GameScore(1) -= 100
-                ModVarsSetUp.HandScore(1) = -100
+                ModVarsSetUp.HandScore(1) -= 100
             End If
         End If
         If ModVarsSetUp.DoubleNil(3) = False And ModVarsSetUp.BidMade(3) = 0 Then
             If ModVarsSetUp.Tricks(3) = 0 Then
                 ModVarsSetUp.GameScore(1) += 100
-                ModVarsSetUp.HandScore(1) = 100
+                ModVarsSetUp.HandScore(1) += 100
             Else
                 ModVarsSetUp.GameScore(1) -= 100
-                ModVarsSetUp.HandScore(1) = -100
+                ModVarsSetUp.HandScore(1) -= 100
             End If
         End If
         If ModVarsSetUp.DoubleNil(2) = False And ModVarsSetUp.BidMade(2) = 0 Then
             If ModVarsSetUp.Tricks(2) = 0 Then
                 ModVarsSetUp.GameScore(2) += 100
-                ModVarsSetUp.HandScore(2) = 100
+                ModVarsSetUp.HandScore(2) += 100
             Else
                 ModVarsSetUp.GameScore(2) -= 100
-                ModVarsSetUp.HandScore(2) = -100
+                ModVarsSetUp.HandScore(2) -= 100
             End If
         End If
         If ModVarsSetUp.DoubleNil(4) = False And ModVarsSetUp.BidMade(4) = 0 Then
             If ModVarsSetUp.Tricks(4) = 0 Then
                 ModVarsSetUp.GameScore(2) += 100
-                ModVarsSetUp.HandScore(2) = 100
+                ModVarsSetUp.HandScore(2) += 100
             Else
                 ModVarsSetUp.GameScore(2) -= 100
-                ModVarsSetUp.HandScore(2) = -100
+                ModVarsSetUp.HandScore(2) -= 100
             End If
         End If
 
@@ -298,12 +297,31 @@ Partial Public Class Table
                 End If
             End If
         End If
-        ' Team 2 at or below -250 ends the game as a win for the player's side. No matching lower
-        ' limit is checked for team 1 here.
+        ' Team 2 at or below -250 ends the game as a win for the player's side, and team 1 there
+        ' as a win for the opponents.
         If ModVarsSetUp.GameScore(2) <= -250 Then
             My.Settings.NGWPlayer += 1
             My.Settings.Save()
             Result = ModMessagMsgBox.MBox(My.Settings.Sname & " their team lost that game with a score lower or equal to - 250.Their loss has been recorded. Do you wish to play another or exit?", "Play", "Exit", "", 1, _
+        "Better Luck Next Time!")
+            If ModMessagMsgBox.Message = 0 Then
+                ModVarsSetUp.GameStarted = False
+                ModVarsSetUp.GameScore(1) = 0
+                ModVarsSetUp.GameScore(2) = 0
+                ModVarsSetUp.HandScore(1) = 0
+                ModVarsSetUp.HandScore(2) = 0
+                DealNewRound()
+                Return
+            Else
+                Me.Close()
+                Application.Exit()
+                End
+            End If
+        End If
+        If ModVarsSetUp.GameScore(1) <= -250 Then
+            My.Settings.NGWOpps += 1
+            My.Settings.Save()
+            Result = ModMessagMsgBox.MBox(My.Settings.Sname & " your team lost that game with a score lower or equal to - 250.Their win has been recorded. Do you wish to play another or exit?", "Play", "Exit", "", 1, _
         "Better Luck Next Time!")
             If ModMessagMsgBox.Message = 0 Then
                 ModVarsSetUp.GameStarted = False
@@ -385,8 +403,8 @@ Partial Public Class Table
         End If
 
         ' Team 2 ahead when both teams are at or above 500 returns or exits at the earlier check,
-        ' so only the Else branch can act here. That branch records a player win whenever team 2
-        ' is not ahead, equal scores included.
+        ' so only the ElseIf branch can act here. It records a player win when team 1 is ahead;
+        ' equal scores go on to the check below.
         If ModVarsSetUp.GameScore(2) >= 500 And ModVarsSetUp.GameScore(1) >= 500 Then
             If ModVarsSetUp.GameScore(2) > ModVarsSetUp.GameScore(1) Then
                 My.Settings.NGWOpps += 1
@@ -405,7 +423,7 @@ Partial Public Class Table
                     Application.Exit()
                     End
                 End If
-            Else
+            ElseIf ModVarsSetUp.GameScore(1) > ModVarsSetUp.GameScore(2) Then
                 My.Settings.NGWPlayer += 1
                 My.Settings.Save()
                 ModVarsSetUp.PlayApplause()

@@ -123,7 +123,10 @@ Public Class GameTests
                                     Person.ClickPicture(Cds(OffSuit))
                                     Assert.Equal(Where.SouthPos, Cards(OffSuit).Position)
                                 End If
-                                Person.ClickPicture(Cds(If(PlayingFirst <> Players.South And Following.Count > 0, Following(0), Held(0))))
+                                Dim Playable As List(Of Integer) = If(PlayingFirst <> Players.South And Following.Count > 0, Following, Held)
+                                ' A second card clicked while the first one moves is not played.
+                                If Playable.Count > 1 Then tb.BeginInvoke(Sub() Person.ClickPicture(Cds(Playable(1))))
+                                Person.ClickPicture(Cds(Playable(0)))
                                 Assert.Equal(Held.Count - 1, Person.Hand(Players.South).Count)
                             End If
                         End Sub
@@ -184,6 +187,8 @@ Public Class GameTests
         TeamBids(2) = BidMade(2) + BidMade(4)
         TeamTricks(1) = Tricks(1) + Tricks(3)
         TeamTricks(2) = Tricks(2) + Tricks(4)
+        HandScore(1) = 0
+        HandScore(2) = 0
         GameStarted = True
     End Sub
 
@@ -232,8 +237,6 @@ Public Class GameTests
             For Each C In Cases
                 GameScore(1) = 0
                 GameScore(2) = 0
-                HandScore(1) = 0
-                HandScore(2) = 0
                 LayOutHand(C.Item1, C.Item2, C.Item3)
                 Assert.Throws(Of GameStopped)(Sub() Person.Run("CheckBidScores"))
                 Assert.Equal({C.Item4(0), C.Item4(1), C.Item5(0), C.Item5(1)}, Scores)
@@ -261,6 +264,37 @@ Public Class GameTests
             Assert.Equal({0, 0, 0}, GameScore)
             Assert.Equal(1, RoundNumber)
             Assert.Equal("Game Score", Person.Table.LblYourScore.Text)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Equal scores at 500 or more record no win and deal one more hand. A side at -250 or below
+    ''' loses, South's side too.
+    ''' </summary>
+    <Fact>
+    Public Sub EqualScoresPastFiveHundredPlayOnAndMinusTwoFiftyLoses()
+        Using P As New Person()
+            P.OpenTable()
+            Dim Won As Integer = Person.Settings.NGWPlayer, Lost As Integer = Person.Settings.NGWOpps
+            P.Answer("One More Hand!", Sub(f) Person.ClickButton(f, "Right"))
+            P.Answer("Better Luck Next Time!", Sub(f) Person.ClickButton(f, "Play"))
+            P.Answer("Game not over.", Sub(f) Person.ClickButton(f, "Right"))
+            StopWhenAskedToBid(P)
+            Dealer = Players.South
+            GameScore(1) = 480
+            GameScore(2) = 480
+            LayOutHand({1, 1, 1, 1}, {1, 1, 1, 1}, {False, False, False, False})
+            Assert.Throws(Of GameStopped)(Sub() Person.Run("CheckBidScores"))
+            Assert.Contains("One More Hand!", P.Seen)
+            Assert.Equal({Won, Lost}, {Person.Settings.NGWPlayer, Person.Settings.NGWOpps})
+
+            ' South and North bid 3 and take 1: 30 off -230.
+            GameScore(1) = -230
+            GameScore(2) = 100
+            LayOutHand({2, 1, 1, 1}, {0, 1, 1, 1}, {False, False, False, False})
+            Assert.Throws(Of GameStopped)(Sub() Person.Run("CheckBidScores"))
+            Assert.Equal({Won, Lost + 1}, {Person.Settings.NGWPlayer, Person.Settings.NGWOpps})
+            Assert.Equal({0, 0, 0}, GameScore)
         End Using
     End Sub
 

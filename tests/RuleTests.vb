@@ -62,14 +62,16 @@ Public Class RuleTests
             Assert.Equal(1, BidMade(Players.North))
             Assert.False(PlayingToLose(Players.North))
 
-            ' The other three bid 13: East goes double nil on a small hand, not on a big one.
+            ' The other three bid 13: East goes double nil, bidding 0, on a small hand worth 1,
+            ' not on a big one.
             ClearHands()
             BidMade(Players.South) = 5
             BidMade(Players.West) = 4
             BidMade(Players.North) = 4
-            Give(Players.East, 1, 2, 3, 4, 38, 39, 40, 41, 42, 43, 44, 45, 46)
+            Give(Players.East, 1, 2, 3, 12, 38, 39, 40, 41, 42, 43, 44, 45, 46)
             Person.Run("ComputerBid", Players.East)
             Assert.True(DoubleNil(Players.East))
+            Assert.Equal(0, BidMade(Players.East))
             Give(Players.East, 52, 51, 50, 25, 12)
             Person.Run("ComputerBid", Players.East)
             Assert.False(DoubleNil(Players.East))
@@ -86,6 +88,20 @@ Public Class RuleTests
         ThirdCard = Third
         LastCard = Fourth
         StartSuit = Cards(First).Suit
+    End Sub
+
+    <Fact>
+    Public Sub ANilSeatLastToPlayOnSpadesLedKeepsItsHighSpade()
+        Using P As New Person()
+            P.OpenTable()
+            ClearHands()
+            ' South leads the eight of spades, West plays the ten and North the five. East, on
+            ' nil, holds the seven and the king of spades and cannot go under all three.
+            Give(Players.East, 43, 49, 1)
+            LayTrick(Players.South, 44, 46, 41, 0)
+            Person.Run("FourthPlayingNil", Players.East)
+            Assert.Equal(43, LastCard)
+        End Using
     End Sub
 
     <Fact>
