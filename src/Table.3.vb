@@ -118,7 +118,6 @@ Partial Public Class Table
                 CardSndSlow()
                 SortSouth()
                 PlayerHasPlayed = True
-                PlayersTurn = False
 
                 ' Stores the card in the trick slot that matches South's place in this trick's
                 ' order.
