@@ -620,7 +620,7 @@ Partial Public Class Table
     End Sub
     Private Sub PlayThirdCard(ByVal Who As Players)
         Dim TheCard As Integer, I As Integer
-        Dim Needed As Boolean = False, WinningPlayer As Players, partner As Players
+        Dim PartnerWinning As Boolean = False, WinningPlayer As Players, partner As Players
 
         'Instructions: only three cards has to be played to Who, if only the start player and one player has been played to Who
         'the best card to play is the lowest one to get rid of unnecesary cards, and try-to-win cards.
@@ -635,27 +635,27 @@ Partial Public Class Table
         WinningPlayer = GetCardWinning()
         ' only one player is forcing that the second player push this player
         Select Case Who
-            ' Needed is True only when the card winning so far belongs to Who's partner (North
-            ' with South, East with West). South has no case, so for South Needed keeps its False
-            ' default.
+            ' PartnerWinning is True only when the card winning so far belongs to Who's partner
+            ' (North with South, East with West). South has no case, so for South PartnerWinning
+            ' keeps its False default.
             Case Players.North
                 ' getting card winning -1 have decided if try to win is played before
                 If WinningPlayer = Players.South Then
-                    Needed = True
+                    PartnerWinning = True
                 Else
-                    Needed = False
+                    PartnerWinning = False
                 End If
             Case Players.East
                 If WinningPlayer = Players.West Then
-                    Needed = True
+                    PartnerWinning = True
                 Else
-                    Needed = False
+                    PartnerWinning = False
                 End If
             Case Players.West
                 If WinningPlayer = Players.East Then
-                    Needed = True
+                    PartnerWinning = True
                 Else
-                    Needed = False
+                    PartnerWinning = False
                 End If
         End Select
         TheCard = -1
@@ -664,7 +664,7 @@ Partial Public Class Table
             ThirdPlayingNil(Who)
         Else
             If HasStartSuit(Who) Then
-                If Needed = False Then
+                If PartnerWinning = False Then
                     ' can not beat, could not happen unless short suit
                     ' try to find a winning one in the same suit
                     For I = 52 To 1 Step -1
@@ -703,8 +703,8 @@ Partial Public Class Table
                 End If
                 ' has not the start suit
             Else
-                If Needed = True Then
-                    ' needed to win , tries to play highest spades, if there are and has not started suit
+                If PartnerWinning = True Then
+                    ' partner winning, tries to play highest spades, if there are and has not started suit
                     For I = 1 To 52
                         If Cards(I).Position = Who Then
                             ' A spade is taken only if neither the led card nor the second card is

@@ -52,29 +52,29 @@ Partial Public Class Table
         Dim Index As Integer
 
         Dim Winner As Players = GetCardWinning()
-        Dim Losing As Boolean = False
+        Dim PartnerWinning As Boolean = False
 
-        ' Losing is True only when the current winner is Who's partner (West with East, North
-        ' with South). South has no Case and keeps False. When True, Who plays low instead of
-        ' trying to overtake.
+        ' PartnerWinning is True only when the current winner is Who's partner (West with East,
+        ' North with South). South has no Case and keeps False. When True, Who plays low instead
+        ' of trying to overtake.
         Select Case Who
             Case Players.West
                 If Winner = Players.East Then
-                    Losing = True
+                    PartnerWinning = True
                 Else
-                    Losing = False
+                    PartnerWinning = False
                 End If
             Case Players.North
                 If Winner = Players.South Then
-                    Losing = True
+                    PartnerWinning = True
                 Else
-                    Losing = False
+                    PartnerWinning = False
                 End If
             Case Players.East
                 If Winner = Players.West Then
-                    Losing = True
+                    PartnerWinning = True
                 Else
-                    Losing = False
+                    PartnerWinning = False
                 End If
         End Select
 
@@ -85,14 +85,14 @@ Partial Public Class Table
             Exit Sub
         End If
         If HasStartSuit(Who) = True Then
-            If Losing = True Then
+            If PartnerWinning = True Then
                 CardNum = LowestCardSuit(Who, StartSuit)
                 If CardNum > 0 Then
                     CardFourFound(Who, CardNum)
                     Exit Sub
                 End If
             End If
-            If Losing = False Then
+            If PartnerWinning = False Then
                 ' The leader is winning, so any start-suit card above StartCard takes the
                 ' trick. The first one found in index order is used.
                 If Winner = PlayingFirst Then
@@ -156,7 +156,7 @@ Partial Public Class Table
                     Exit Sub
                 Else
                 End If
-            End If 'not losing
+            End If 'partner not winning
         Else 'does not have start suit?
             ' When spades were led and Who holds none, no card can win, so the lowest card in
             ' hand is thrown.
@@ -168,7 +168,7 @@ Partial Public Class Table
                 End If
 
             End If 'suit is spades
-            If Losing = False Then
+            If PartnerWinning = False Then
                 ' Who holds no start-suit card and the leader is winning, so any spade wins
                 ' the trick.
                 If Winner = PlayingFirst Then
@@ -222,14 +222,14 @@ Partial Public Class Table
 
             End If
             ' The partner is winning, so the lowest card is thrown instead of a spade.
-            If Losing = True Then
+            If PartnerWinning = True Then
                 CardNum = GetLowestCardHand(Who)
                 If CardNum > 0 Then
                     CardFourFound(Who, CardNum)
                     Exit Sub
                 End If
             End If
-            'if we get here losing and we don't have spade
+            'if we get here we have no spade that wins
 
             CardNum = GetLowestCardHand(Who)
             If CardNum > 0 Then
