@@ -210,19 +210,14 @@ Partial Public Class Table
         ' Computer bidding runs with a fixed 1500 ms delay. The user's speed setting is put back
         ' at the end of the sub.
         DelayMS = 1500
-        Dim ClubsBid, DiamondsBid, HeartsBid, SpadesBid As Integer
-        Dim ClubsLedBid, DiamondsLedBid, SpadesLedBid As Integer
+        Dim ClubsHeld, DiamondsHeld, HeartsHeld, SpadesHeld As Integer
         Dim TheBid, I As Integer
-        Dim TcardPlayed(52) As Boolean
-        SpadesBid = 0
-        ClubsBid = 0
-        DiamondsBid = 0
-        HeartsBid = 0
+        SpadesHeld = 0
+        ClubsHeld = 0
+        DiamondsHeld = 0
+        HeartsHeld = 0
         TheBid = 0
-        ClubsLedBid = 0
-        DiamondsLedBid = 0
-        SpadesLedBid = 0
-        Dim BigJ, LittleJ, BackIsBig, DArun, HeartsLedBid As Boolean
+        Dim BigJ, LittleJ, ClubAce, DiamondAce, HeartAce As Boolean
 
         If Who = Players.West Then
             ' If the other three bids total 13 or more, for example 5 + 4 + 4, this seat becomes a
@@ -240,31 +235,24 @@ Partial Public Class Table
             'Players.East = East location index.  This is the computer who holds seat East
         End If
         For I = 1 To 52
-            TcardPlayed(I) = False
-        Next
-
-        For I = 1 To 52
-            If Cards(I).Position = Who Then TcardPlayed(I) = True
-        Next
-        For I = 1 To 52
             If Cards(I).Position = Who Then
                 If Cards(I).Suit = Suits.Diamonds Then
-                    DiamondsBid = DiamondsBid + 1
+                    DiamondsHeld = DiamondsHeld + 1
                 ElseIf Cards(I).Suit = Suits.Clubs Then
-                    ClubsBid = ClubsBid + 1
+                    ClubsHeld = ClubsHeld + 1
                 ElseIf Cards(I).Suit = Suits.Hearts Then
-                    HeartsBid = HeartsBid + 1
+                    HeartsHeld = HeartsHeld + 1
                 ElseIf Cards(I).Suit = Suits.Spades Then
-                    SpadesBid = SpadesBid + 1
+                    SpadesHeld = SpadesHeld + 1
                 End If
             End If
         Next
         BigJ = False
         LittleJ = False
-        DArun = False
-        BackIsBig = False
-        HeartsLedBid = False
-        ' Worked bid: both jokers, ace of spades with SpadesBid at 4, ace and king of hearts, and
+        DiamondAce = False
+        ClubAce = False
+        HeartAce = False
+        ' Worked bid: both jokers, ace of spades with SpadesHeld at 4, ace and king of hearts, and
         ' one diamond give 8. That is 1 for the big joker, 2 for the little joker, 2 for the ace
         ' of spades, 1 for the heart ace, 1 for the heart king and 1 for the short diamond.
         For I = 1 To 52
@@ -292,7 +280,7 @@ Partial Public Class Table
         For I = 1 To 52
             If Cards(I).Position = Who Then
                 If Cards(I).Value = CardValues.LittleJoker Then
-                    If SpadesBid >= 3 Then TheBid = TheBid + 1
+                    If SpadesHeld >= 3 Then TheBid = TheBid + 1
                 End If
             End If
         Next
@@ -308,7 +296,7 @@ Partial Public Class Table
         For I = 1 To 52
             If Cards(I).Position = Who Then
                 If Cards(I).Value = CardValues.Ace And Cards(I).Suit = Suits.Spades Then
-                    If SpadesBid >= 4 Then TheBid = TheBid + 1
+                    If SpadesHeld >= 4 Then TheBid = TheBid + 1
                 End If
             End If
         Next
@@ -316,7 +304,7 @@ Partial Public Class Table
         For I = 1 To 52
             If Cards(I).Position = Who Then
                 If Cards(I).Value = CardValues.Ace And Cards(I).Suit = Suits.Diamonds Then
-                    DArun = True
+                    DiamondAce = True
                     TheBid = TheBid + 1
                 End If
             End If
@@ -325,7 +313,7 @@ Partial Public Class Table
         For I = 1 To 52
             If Cards(I).Position = Who Then
                 If Cards(I).Value = CardValues.Ace And Cards(I).Suit = Suits.Clubs Then
-                    BackIsBig = True
+                    ClubAce = True
                     TheBid = TheBid + 1
                 End If
             End If
@@ -333,14 +321,14 @@ Partial Public Class Table
         For I = 1 To 52
             If Cards(I).Position = Who Then
                 If Cards(I).Value = CardValues.Ace And Cards(I).Suit = Suits.Hearts Then
-                    HeartsLedBid = True
+                    HeartAce = True
                     TheBid = TheBid + 1
                 End If
             End If
         Next
-        Dim diaking, Clubking, HeartKing As Boolean
-        diaking = False
-        Clubking = False
+        Dim DiamondKing, ClubKing, HeartKing As Boolean
+        DiamondKing = False
+        ClubKing = False
         HeartKing = False
         'This section I check for kings of each suit.
         For I = 1 To 52
@@ -348,44 +336,44 @@ Partial Public Class Table
                 If Cards(I).Suit = Suits.Diamonds Then
                     ' A king counts once. With the ace of its suit it is flagged, so the four-card
                     ' length rule below does not add it again.
-                    If Cards(I).Value = CardValues.King And DArun Then
-                        diaking = True
+                    If Cards(I).Value = CardValues.King And DiamondAce Then
+                        DiamondKing = True
                         TheBid = TheBid + 1
                     End If
-                    If Cards(I).Value = CardValues.King And DiamondsBid >= 4 And Not diaking Then TheBid = TheBid + 1
+                    If Cards(I).Value = CardValues.King And DiamondsHeld >= 4 And Not DiamondKing Then TheBid = TheBid + 1
                 ElseIf Cards(I).Suit = Suits.Clubs Then
-                    If Cards(I).Value = CardValues.King And BackIsBig Then
-                        Clubking = True
+                    If Cards(I).Value = CardValues.King And ClubAce Then
+                        ClubKing = True
                         TheBid = TheBid + 1
                     End If
-                    If Cards(I).Value = CardValues.King And ClubsBid >= 4 And Not Clubking Then TheBid = TheBid + 1
+                    If Cards(I).Value = CardValues.King And ClubsHeld >= 4 And Not ClubKing Then TheBid = TheBid + 1
                 ElseIf Cards(I).Suit = Suits.Hearts Then
-                    If Cards(I).Value = CardValues.King And HeartsLedBid Then
+                    If Cards(I).Value = CardValues.King And HeartAce Then
                         HeartKing = True
                         TheBid = TheBid + 1
                     End If
-                    If Cards(I).Value = CardValues.King And HeartsBid >= 4 And Not HeartKing Then TheBid = TheBid + 1
+                    If Cards(I).Value = CardValues.King And HeartsHeld >= 4 And Not HeartKing Then TheBid = TheBid + 1
                 End If
             End If
         Next
         ' Short suits with long spades earn ruffing tricks. A singleton needs more than three
         ' spades and a doubleton more than four. A void adds nothing here.
-        If DiamondsBid = 1 And SpadesBid > 3 Then
+        If DiamondsHeld = 1 And SpadesHeld > 3 Then
             TheBid = TheBid + 1
         End If
-        If ClubsBid = 1 And SpadesBid > 3 Then
+        If ClubsHeld = 1 And SpadesHeld > 3 Then
             TheBid = TheBid + 1
         End If
-        If HeartsBid = 1 And SpadesBid > 3 Then
+        If HeartsHeld = 1 And SpadesHeld > 3 Then
             TheBid = TheBid + 1
         End If
-        If DiamondsBid = 2 And SpadesBid > 4 Then
+        If DiamondsHeld = 2 And SpadesHeld > 4 Then
             TheBid = TheBid + 1
         End If
-        If ClubsBid = 2 And SpadesBid > 4 Then
+        If ClubsHeld = 2 And SpadesHeld > 4 Then
             TheBid = TheBid + 1
         End If
-        If HeartsBid = 2 And SpadesBid > 4 Then
+        If HeartsHeld = 2 And SpadesHeld > 4 Then
             TheBid = TheBid + 1
         End If
         ' BidMade is indexed by the Players value, so West, North and East must map to 2, 3 and 4,
