@@ -180,7 +180,7 @@ Partial Public Class Table
         HandScore(Teams.Us) = 0
         HandScore(Teams.Them) = 0
 
-        LblTheirHadnScore.Text = "Hand Score: "
+        LblTheirHandScore.Text = "Hand Score: "
         LblYourHandScore.Text = "Hand Score: "
         LblRoundNum.Text = "RoundNumber: " & RoundNumber
         LblTSNBid.Text = "Bid"

@@ -49,7 +49,7 @@ Partial Class Table
         Me.LblNname = New System.Windows.Forms.Label()
         Me.LblRoundNum = New System.Windows.Forms.Label()
         Me.LblYourHandScore = New System.Windows.Forms.Label()
-        Me.LblTheirHadnScore = New System.Windows.Forms.Label()
+        Me.LblTheirHandScore = New System.Windows.Forms.Label()
         Me.MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -483,17 +483,17 @@ Partial Class Table
         Me.LblYourHandScore.TabIndex = 253
         Me.LblYourHandScore.Text = "Hand Score"
         '
-        'LblTheirHadnScore
+        'LblTheirHandScore
         '
-        Me.LblTheirHadnScore.AutoSize = True
-        Me.LblTheirHadnScore.BackColor = System.Drawing.Color.PaleTurquoise
-        Me.LblTheirHadnScore.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.LblTheirHadnScore.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.LblTheirHadnScore.Location = New System.Drawing.Point(542, 246)
-        Me.LblTheirHadnScore.Name = "LblTheirHadnScore"
-        Me.LblTheirHadnScore.Size = New System.Drawing.Size(99, 20)
-        Me.LblTheirHadnScore.TabIndex = 254
-        Me.LblTheirHadnScore.Text = "Hand Score"
+        Me.LblTheirHandScore.AutoSize = True
+        Me.LblTheirHandScore.BackColor = System.Drawing.Color.PaleTurquoise
+        Me.LblTheirHandScore.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.LblTheirHandScore.Font = New System.Drawing.Font("Microsoft Sans Serif", 11.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.LblTheirHandScore.Location = New System.Drawing.Point(542, 246)
+        Me.LblTheirHandScore.Name = "LblTheirHandScore"
+        Me.LblTheirHandScore.Size = New System.Drawing.Size(99, 20)
+        Me.LblTheirHandScore.TabIndex = 254
+        Me.LblTheirHandScore.Text = "Hand Score"
         '
         'Table
         '
@@ -501,7 +501,7 @@ Partial Class Table
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(684, 561)
-        Me.Controls.Add(Me.LblTheirHadnScore)
+        Me.Controls.Add(Me.LblTheirHandScore)
         Me.Controls.Add(Me.LblYourHandScore)
         Me.Controls.Add(Me.LblRoundNum)
         Me.Controls.Add(Me.LblYourScore)

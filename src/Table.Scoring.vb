@@ -233,17 +233,17 @@ Partial Public Class Table
             ModVarsSetUp.GameScore(2) += ModVarsSetUp.TeamBids(2) * 10
             LblTheirScore.Text = "Game Score " & ModVarsSetUp.GameScore(2)
             ModVarsSetUp.HandScore(2) += ModVarsSetUp.TeamBids(2) * 10
-            LblTheirHadnScore.Text = "Hand Score: " & ModVarsSetUp.HandScore(2)
+            LblTheirHandScore.Text = "Hand Score: " & ModVarsSetUp.HandScore(2)
         ElseIf ModVarsSetUp.TeamTricks(2) > ModVarsSetUp.TeamBids(2) Then
             ModVarsSetUp.GameScore(2) += (ModVarsSetUp.TeamBids(2) * 10) + (ModVarsSetUp.TeamTricks(2) - ModVarsSetUp.TeamBids(2))
             LblTheirScore.Text = "Game Score " & ModVarsSetUp.GameScore(2)
             ModVarsSetUp.HandScore(2) += (ModVarsSetUp.TeamBids(2) * 10) + (ModVarsSetUp.TeamTricks(2) - ModVarsSetUp.TeamBids(2))
-            LblTheirHadnScore.Text = "Hand Score: " & ModVarsSetUp.HandScore(2)
+            LblTheirHandScore.Text = "Hand Score: " & ModVarsSetUp.HandScore(2)
         ElseIf ModVarsSetUp.TeamTricks(2) < ModVarsSetUp.TeamBids(2) Then
             ModVarsSetUp.GameScore(2) -= ModVarsSetUp.TeamBids(2) * 10
             LblTheirScore.Text = "Game Score " & ModVarsSetUp.GameScore(2)
             ModVarsSetUp.HandScore(2) -= ModVarsSetUp.TeamBids(2) * 10
-            LblTheirHadnScore.Text = "Hand Score: " & ModVarsSetUp.HandScore(2)
+            LblTheirHandScore.Text = "Hand Score: " & ModVarsSetUp.HandScore(2)
         End If
 
         'Make sure for game over and a hand has been played.

@@ -77,7 +77,7 @@ Partial Public Class Table
     Friend WithEvents GamesWonToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents DeleteStatisticsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents LblYourHandScore As System.Windows.Forms.Label
-    Friend WithEvents LblTheirHadnScore As System.Windows.Forms.Label
+    Friend WithEvents LblTheirHandScore As System.Windows.Forms.Label
 
     ''' <summary>
     ''' These game-state fields start as False and 0 when the form is constructed.

@@ -204,7 +204,7 @@ Public Class GameTests
             LayOutHand({3, 2, 0, 4}, {4, 3, 0, 6}, {False, False, False, False})
             P.Answer("Game not over.", Sub(f)
                                            Assert.Equal({"Game Score: 231", "Hand Score: 131", "Game Score 113", "Hand Score: 63"},
-                                                        {T.LblYourScore.Text, T.LblYourHandScore.Text, T.LblTheirScore.Text, T.LblTheirHadnScore.Text})
+                                                        {T.LblYourScore.Text, T.LblYourHandScore.Text, T.LblTheirScore.Text, T.LblTheirHandScore.Text})
                                            Person.ClickButton(f, "Right")
                                        End Sub)
             StopWhenAskedToBid(P)
