@@ -8,18 +8,18 @@ Partial Public Class Table
         If PlayingFirst = Players.West Then
 
             ComputerBid(Players.West)
-            UpdateStatus(My.Settings.Wname & " has bid " & BidMade(2), 1)
-            LblTSWBid.Text = "Bid: " & BidMade(2)
+            UpdateStatus(My.Settings.Wname & " has bid " & BidMade(Players.West), 1)
+            LblTSWBid.Text = "Bid: " & BidMade(Players.West)
             PauseIt()
             PlayBeep()
             ComputerBid(Players.North)
-            UpdateStatus(My.Settings.Nname & " has bid " & BidMade(3), 1)
-            LblTSNBid.Text = "Bid: " & BidMade(3)
+            UpdateStatus(My.Settings.Nname & " has bid " & BidMade(Players.North), 1)
+            LblTSNBid.Text = "Bid: " & BidMade(Players.North)
             PauseIt()
             PlayBeep()
             ComputerBid(Players.East)
-            UpdateStatus(My.Settings.Ename & " has bid " & BidMade(4), 1)
-            LblTSEBid.Text = "Bid: " & BidMade(4)
+            UpdateStatus(My.Settings.Ename & " has bid " & BidMade(Players.East), 1)
+            LblTSEBid.Text = "Bid: " & BidMade(Players.East)
             PauseIt()
             PlayBeep()
             UpdateStatus(My.Settings.Sname & " please make your bid.", 1)
@@ -38,17 +38,17 @@ Partial Public Class Table
             Else
                 ' This is a blind bid: the cards are shown only after DoubleNil is set and the bid
                 ' is fixed at 0.
-                DoubleNil(1) = True
-                BidMade(1) = 0
-                LblTSBid.Text = "Bid: " & BidMade(1)
+                DoubleNil(Players.South) = True
+                BidMade(Players.South) = 0
+                LblTSBid.Text = "Bid: " & BidMade(Players.South)
                 UpdateStatus(My.Settings.Sname & " has bid Double Nil for 200 points.", 1)
                 ShowPlayersCards()
                 Beep()
             End If
-            If DoubleNil(1) = False Then
+            If DoubleNil(Players.South) = False Then
                 ShowPlayersCards()
-                UpdateStatus(My.Settings.Sname & " has bid " & BidMade(1), 1)
-                LblTSBid.Text = "Bid: " & BidMade(1)
+                UpdateStatus(My.Settings.Sname & " has bid " & BidMade(Players.South), 1)
+                LblTSBid.Text = "Bid: " & BidMade(Players.South)
                 PlayBeep()
             End If
 
@@ -56,14 +56,14 @@ Partial Public Class Table
         If PlayingFirst = Players.North Then
             'Players.North = North location index.  This is the computer who holds seat North
             ComputerBid(Players.North)
-            UpdateStatus(My.Settings.Nname & " has bid " & BidMade(3), 1)
-            LblTSNBid.Text = "Bid: " & BidMade(3)
+            UpdateStatus(My.Settings.Nname & " has bid " & BidMade(Players.North), 1)
+            LblTSNBid.Text = "Bid: " & BidMade(Players.North)
             PauseIt()
             PlayBeep()
             ComputerBid(Players.East)
-            UpdateStatus(My.Settings.Ename & " has bid " & BidMade(4), 1)
+            UpdateStatus(My.Settings.Ename & " has bid " & BidMade(Players.East), 1)
             'Players.East = East location index.  This is the computer who holds seat East
-            LblTSEBid.Text = "Bid: " & BidMade(4)
+            LblTSEBid.Text = "Bid: " & BidMade(Players.East)
             PauseIt()
             PlayBeep()
 
@@ -79,36 +79,36 @@ Partial Public Class Table
                 Loop Until PlayerHasBid = True
                 PlayerHasBid = False
             Else 'This is the double blind bid.
-                DoubleNil(1) = True
-                BidMade(1) = 0
-                LblTSBid.Text = "Bid: " & BidMade(1)
+                DoubleNil(Players.South) = True
+                BidMade(Players.South) = 0
+                LblTSBid.Text = "Bid: " & BidMade(Players.South)
                 UpdateStatus(My.Settings.Sname & " has bid Double Nil for 200 points.", 1)
                 ShowPlayersCards()
                 Beep()
             End If
-            If DoubleNil(1) = False Then
-                UpdateStatus(My.Settings.Sname & " has bid " & BidMade(1), 1)
-                LblTSBid.Text = "Bid: " & BidMade(1)
+            If DoubleNil(Players.South) = False Then
+                UpdateStatus(My.Settings.Sname & " has bid " & BidMade(Players.South), 1)
+                LblTSBid.Text = "Bid: " & BidMade(Players.South)
                 PlayBeep()
             End If
             'I have placed this out side of the If -- Then statement so that the player will always get credit for his bid. 
             'sometimes the Double Blind for 200 was not showing and only showing for the double Nil for 200 points. 
             'This was causing the player to lose their 200 points. Now the player will always receive them. 
-            UpdateStatus(My.Settings.Sname & " has bid " & BidMade(1), 1)
-            LblTSBid.Text = "Bid: " & BidMade(1)
+            UpdateStatus(My.Settings.Sname & " has bid " & BidMade(Players.South), 1)
+            LblTSBid.Text = "Bid: " & BidMade(Players.South)
             PauseIt()
             PlayBeep()
             ComputerBid(Players.West)
-            UpdateStatus(My.Settings.Wname & " has bid " & BidMade(2), 1)
-            LblTSWBid.Text = "Bid: " & BidMade(2)
+            UpdateStatus(My.Settings.Wname & " has bid " & BidMade(Players.West), 1)
+            LblTSWBid.Text = "Bid: " & BidMade(Players.West)
             PauseIt()
             PlayBeep()
         End If
         If PlayingFirst = Players.East Then
             'I am going to put them in order of play. Players.East for east is defined in the module.
             ComputerBid(Players.East)
-            UpdateStatus(My.Settings.Ename & " has bid " & BidMade(4), 1)
-            LblTSEBid.Text = "Bid: " & BidMade(4)
+            UpdateStatus(My.Settings.Ename & " has bid " & BidMade(Players.East), 1)
+            LblTSEBid.Text = "Bid: " & BidMade(Players.East)
             PauseIt()
             PlayBeep()
 
@@ -123,33 +123,33 @@ Partial Public Class Table
                 Loop Until PlayerHasBid = True
                 PlayerHasBid = False
             Else 'Players.South = South location index.  This is the human who holds seat South
-                DoubleNil(1) = True
-                BidMade(1) = 0
-                LblTSBid.Text = "Bid: " & BidMade(1)
+                DoubleNil(Players.South) = True
+                BidMade(Players.South) = 0
+                LblTSBid.Text = "Bid: " & BidMade(Players.South)
                 UpdateStatus(My.Settings.Sname & " has bid Double Nil for 200 points.", 1)
                 ShowPlayersCards()
                 Beep()
             End If
-            If DoubleNil(1) = False Then
-                UpdateStatus(My.Settings.Sname & " has bid " & BidMade(1), 1)
-                LblTSBid.Text = "Bid: " & BidMade(1)
+            If DoubleNil(Players.South) = False Then
+                UpdateStatus(My.Settings.Sname & " has bid " & BidMade(Players.South), 1)
+                LblTSBid.Text = "Bid: " & BidMade(Players.South)
                 PlayBeep()
             End If
             'I have placed this out side of the If -- Then statement so that the player will always get credit for his bid. 
             'sometimes the Double Blind for 200 was not showing and only showing for the double Nil for 200 points. 
             'This was causing the player to lose their 200 points. Now the player will always receive them. 
-            LblTSBid.Text = "Bid: " & BidMade(1)
+            LblTSBid.Text = "Bid: " & BidMade(Players.South)
             PlayBeep()
             PauseIt()
             ComputerBid(Players.West)
-            UpdateStatus(My.Settings.Wname & " has bid " & BidMade(2), 1)
-            LblTSWBid.Text = "Bid: " & BidMade(2)
+            UpdateStatus(My.Settings.Wname & " has bid " & BidMade(Players.West), 1)
+            LblTSWBid.Text = "Bid: " & BidMade(Players.West)
             PauseIt()
             PlayBeep()
             ComputerBid(Players.North)
-            UpdateStatus(My.Settings.Nname & " has bid " & BidMade(3), 1)
+            UpdateStatus(My.Settings.Nname & " has bid " & BidMade(Players.North), 1)
             'Players.North = North location index.  This is the computer who holds seat North
-            LblTSNBid.Text = "Bid: " & BidMade(3)
+            LblTSNBid.Text = "Bid: " & BidMade(Players.North)
             PlayBeep()
             PauseIt()
         End If
@@ -165,40 +165,39 @@ Partial Public Class Table
                 Loop Until PlayerHasBid = True
                 PlayerHasBid = False
             Else
-                DoubleNil(1) = True
-                BidMade(1) = 0
-                LblTSBid.Text = "Bid: " & BidMade(1)
+                DoubleNil(Players.South) = True
+                BidMade(Players.South) = 0
+                LblTSBid.Text = "Bid: " & BidMade(Players.South)
                 UpdateStatus(My.Settings.Sname & " has bid Double Nil for 200 points.", 1)
                 ShowPlayersCards()
                 Beep()
             End If
-            If DoubleNil(1) = False Then
-                UpdateStatus(My.Settings.Sname & " has bid " & BidMade(1), 1)
-                LblTSBid.Text = "Bid: " & BidMade(1)
+            If DoubleNil(Players.South) = False Then
+                UpdateStatus(My.Settings.Sname & " has bid " & BidMade(Players.South), 1)
+                LblTSBid.Text = "Bid: " & BidMade(Players.South)
                 PlayBeep()
             End If
             ComputerBid(Players.West)
-            UpdateStatus(My.Settings.Wname & " has bid " & BidMade(2), 1)
-            LblTSWBid.Text = "Bid: " & BidMade(2)
+            UpdateStatus(My.Settings.Wname & " has bid " & BidMade(Players.West), 1)
+            LblTSWBid.Text = "Bid: " & BidMade(Players.West)
             PauseIt()
             PlayBeep()
             ComputerBid(Players.North)
-            UpdateStatus(My.Settings.Nname & " has bid " & BidMade(3), 1)
-            LblTSNBid.Text = "Bid: " & BidMade(3)
+            UpdateStatus(My.Settings.Nname & " has bid " & BidMade(Players.North), 1)
+            LblTSNBid.Text = "Bid: " & BidMade(Players.North)
             PauseIt()
             PlayBeep()
             ComputerBid(Players.East)
-            UpdateStatus(My.Settings.Ename & " has bid " & BidMade(4), 1)
-            LblTSEBid.Text = "Bid: " & BidMade(4)
+            UpdateStatus(My.Settings.Ename & " has bid " & BidMade(Players.East), 1)
+            LblTSEBid.Text = "Bid: " & BidMade(Players.East)
             PauseIt()
             PlayBeep()
         End If
-        ' Team totals pair South with North (1 + 3) and West with East (2 + 4). A double nil bid
-        ' adds 0 here.
-        TeamBids(2) = BidMade(2) + BidMade(4)
-        TeamBids(1) = BidMade(1) + BidMade(3)
-        LblPteamBid.Text = "Team Bid " & TeamBids(1)
-        LblOppTeamBid.Text = "Team Bid " & TeamBids(2)
+        ' Team totals pair South with North and West with East. A double nil bid adds 0 here.
+        TeamBids(Teams.Them) = BidMade(Players.West) + BidMade(Players.East)
+        TeamBids(Teams.Us) = BidMade(Players.South) + BidMade(Players.North)
+        LblPteamBid.Text = "Team Bid " & TeamBids(Teams.Us)
+        LblOppTeamBid.Text = "Team Bid " & TeamBids(Teams.Them)
         ' The user's speed returns for play, and the hand is played straight from here once
         ' bidding is marked done.
         DelayMS = My.Settings.Speed
@@ -222,16 +221,16 @@ Partial Public Class Table
         If Who = Players.West Then
             ' If the other three bids total 13 or more, for example 5 + 4 + 4, this seat becomes a
             ' double nil candidate. Whether it stays one is decided after this seat's own bid.
-            If BidMade(3) + BidMade(4) + BidMade(1) >= 13 Then DoubleNil(2) = True
+            If BidMade(Players.North) + BidMade(Players.East) + BidMade(Players.South) >= 13 Then DoubleNil(Players.West) = True
             'Players.West = West location index.  This is the computer who holds seat West
         End If
         If Who = Players.North Then
-            If BidMade(4) + BidMade(1) + BidMade(2) >= 13 Then DoubleNil(3) = True
+            If BidMade(Players.East) + BidMade(Players.South) + BidMade(Players.West) >= 13 Then DoubleNil(Players.North) = True
             'Players.North = North location index.  This is the computer who holds seat North
         End If
 
         If Who = Players.East Then
-            If BidMade(1) + BidMade(2) + BidMade(3) >= 13 Then DoubleNil(4) = True
+            If BidMade(Players.South) + BidMade(Players.West) + BidMade(Players.North) >= 13 Then DoubleNil(Players.East) = True
             'Players.East = East location index.  This is the computer who holds seat East
         End If
         For I = 1 To 52
@@ -376,39 +375,38 @@ Partial Public Class Table
         If HeartsHeld = 2 And SpadesHeld > 4 Then
             TheBid = TheBid + 1
         End If
-        ' BidMade is indexed by the Players value, so West, North and East must map to 2, 3 and 4,
-        ' as the checks below assume. South, the person, is 1.
+        ' BidMade is indexed by the Players value.
         BidMade(Who) = TheBid
 
         ' The candidate is kept only when its own computed bid is 2 or less, and its bid is then
         ' 0.
         If Who = Players.West Then
-            If DoubleNil(2) Then 'Players.West = West location index.  This is the computer who holds seat West
-                If BidMade(2) <= 2 Then 'This brakes it down so that I am not playing double Nil all the time. 
-                    DoubleNil(2) = True
-                    BidMade(2) = 0
+            If DoubleNil(Players.West) Then 'Players.West = West location index.  This is the computer who holds seat West
+                If BidMade(Players.West) <= 2 Then 'This brakes it down so that I am not playing double Nil all the time. 
+                    DoubleNil(Players.West) = True
+                    BidMade(Players.West) = 0
                 Else
-                    DoubleNil(2) = False
+                    DoubleNil(Players.West) = False
                 End If
             End If
         End If
         If Who = Players.North Then
-            If DoubleNil(3) Then 'Players.North = north location index.  This is the computer who holds seat North
-                If BidMade(3) <= 2 Then 'This brakes it down so that I am not playing double Nil all the time. 
-                    DoubleNil(3) = True
-                    BidMade(3) = 0
+            If DoubleNil(Players.North) Then 'Players.North = north location index.  This is the computer who holds seat North
+                If BidMade(Players.North) <= 2 Then 'This brakes it down so that I am not playing double Nil all the time. 
+                    DoubleNil(Players.North) = True
+                    BidMade(Players.North) = 0
                 Else
-                    DoubleNil(3) = False
+                    DoubleNil(Players.North) = False
                 End If
             End If
         End If
         If Who = Players.East Then
-            If DoubleNil(4) Then 'Players.East = east location index.  This is the computer who holds seat East
-                If BidMade(4) <= 2 Then 'This brakes it down so that I am not playing double Nil all the time. 
-                    DoubleNil(4) = True
-                    BidMade(4) = 0
+            If DoubleNil(Players.East) Then 'Players.East = east location index.  This is the computer who holds seat East
+                If BidMade(Players.East) <= 2 Then 'This brakes it down so that I am not playing double Nil all the time. 
+                    DoubleNil(Players.East) = True
+                    BidMade(Players.East) = 0
                 Else
-                    DoubleNil(4) = False
+                    DoubleNil(Players.East) = False
                 End If
             End If
         End If

@@ -248,7 +248,7 @@ Partial Public Class Table
 
     ''' <summary>
     ''' Credits the trick to the winner and to the team total. South and North share
-    ''' TeamTricks(Players.South), and West and East share TeamTricks(Players.West). The winner
+    ''' TeamTricks(Teams.Us), and West and East share TeamTricks(Teams.Them). The winner
     ''' then leads and the rest follow in rotation. For example, if North wins, the order
     ''' becomes North, East, South, West.
     ''' </summary>
@@ -256,8 +256,8 @@ Partial Public Class Table
         If TheWinner = Players.South Then
             Tricks(Players.South) += 1
             LblSTricks.Text = "Tricks: " & Tricks(Players.South)
-            TeamTricks(Players.South) += 1
-            LblYourTrickMade.Text = "Team Tricks: " & TeamTricks(Players.South)
+            TeamTricks(Teams.Us) += 1
+            LblYourTrickMade.Text = "Team Tricks: " & TeamTricks(Teams.Us)
             UpdateStatus(My.Settings.Sname & " was the winner of that trick and will now lead. Click 'Next Play' to play next trick.", 1)
             PlayingFirst = Players.South
             PlayingSecond = Players.West
@@ -266,8 +266,8 @@ Partial Public Class Table
         ElseIf TheWinner = Players.West Then
             Tricks(Players.West) += 1
             LblTSWtricks.Text = "Tricks: " & Tricks(Players.West)
-            TeamTricks(Players.West) += 1
-            LblTheirTricksMade.Text = "Team Tricks: " & TeamTricks(Players.West)
+            TeamTricks(Teams.Them) += 1
+            LblTheirTricksMade.Text = "Team Tricks: " & TeamTricks(Teams.Them)
             UpdateStatus(My.Settings.Wname & " was the winner of that trick and will now lead. Click 'Next Play' to play next trick.", 1)
             PlayingFirst = Players.West
             PlayingSecond = Players.North
@@ -276,8 +276,8 @@ Partial Public Class Table
         ElseIf TheWinner = Players.North Then
             Tricks(Players.North) += 1
             LblNtricks.Text = "Tricks: " & Tricks(Players.North)
-            TeamTricks(Players.South) += 1
-            LblYourTrickMade.Text = "Team Tricks: " & TeamTricks(Players.South)
+            TeamTricks(Teams.Us) += 1
+            LblYourTrickMade.Text = "Team Tricks: " & TeamTricks(Teams.Us)
             UpdateStatus(My.Settings.Nname & " was the winner of that trick and will now lead a card. Click 'Next Play' to play next trick.", 1)
             PlayingFirst = Players.North
             PlayingSecond = Players.East
@@ -287,8 +287,8 @@ Partial Public Class Table
             UpdateStatus(My.Settings.Ename & " was the winner of that trick and will now lead a card. Click 'Next Play' to play next trick.", 1)
             Tricks(Players.East) += 1
             LblTSEtricks.Text = "Tricks: " & Tricks(Players.East)
-            TeamTricks(Players.West) += 1
-            LblTheirTricksMade.Text = "Team Tricks: " & TeamTricks(Players.West)
+            TeamTricks(Teams.Them) += 1
+            LblTheirTricksMade.Text = "Team Tricks: " & TeamTricks(Teams.Them)
             PlayingFirst = Players.East
             PlayingSecond = Players.South
             PlayingThird = Players.West
