@@ -174,7 +174,7 @@ Module ModVarsSetUp
     ''' True when Who holds a card of StartSuit higher than the card led.
     ''' </summary>
     Public Function BeatStartCard(ByVal Who As Players) As Boolean
-        Dim TheCard As Integer = GethighestCardHandSuit(Who, StartSuit)
+        Dim TheCard As Integer = GetHighestCardHandSuit(Who, StartSuit)
         Return TheCard > 0 AndAlso Cards(TheCard).Value > Cards(StartCard).Value
     End Function
 
@@ -187,7 +187,7 @@ Module ModVarsSetUp
         Return 0
     End Function
 
-    Public Function GethighestCardHandSuit(ByVal Who As Players, ByVal Suit As Suits) As Integer
+    Public Function GetHighestCardHandSuit(ByVal Who As Players, ByVal Suit As Suits) As Integer
         For I As Integer = 52 To 1 Step -1
             If Cards(I).Position = Who And Cards(I).Suit = Suit Then Return I
         Next
@@ -198,7 +198,7 @@ Module ModVarsSetUp
         Return EndCardHand(Who, False)
     End Function
 
-    Public Function GethighestCardHand(ByVal Who As Players) As Integer
+    Public Function GetHighestCardHand(ByVal Who As Players) As Integer
         Return EndCardHand(Who, True)
     End Function
 
@@ -228,7 +228,7 @@ Module ModVarsSetUp
     Public Function PlaySoleCardSuit(ByVal Who As Players) As Integer
         For Suit As Suits = Suits.Diamonds To Suits.Hearts
             Dim Lowest As Integer = LowestCardSuit(Who, Suit)
-            If Lowest > 0 And Lowest = GethighestCardHandSuit(Who, Suit) Then Return Lowest
+            If Lowest > 0 And Lowest = GetHighestCardHandSuit(Who, Suit) Then Return Lowest
         Next
         Return 0
     End Function

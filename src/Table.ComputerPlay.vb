@@ -148,7 +148,7 @@ Partial Public Class Table
             ' While the partner is still nil (bid 0, no trick yet), the highest card in hand is
             ' led, so this seat rather than the partner is likelier to take the trick.
             If BidMade(WhoseTurn) = 0 And Tricks(WhoseTurn) = 0 Then 'partner playing nil
-                TheCard = GethighestCardHand(Who)
+                TheCard = GetHighestCardHand(Who)
                 If TheCard > 0 Then
                     CardFirstCardFound(Who, TheCard)
                     Exit Sub
@@ -269,7 +269,7 @@ Partial Public Class Table
             End If
         Else
             ' Void in the led suit, so the highest card is discarded.
-            TheCard = GethighestCardHand(Who)
+            TheCard = GetHighestCardHand(Who)
             If TheCard > 0 Then
                 CardSecondFound(Who, TheCard)
                 Exit Sub
@@ -502,7 +502,7 @@ Partial Public Class Table
             ' can not worry about beating partner, is impossible for select suit
             ' is a sure trick
             If Cards(StartCard).Suit <> Suits.Spades And Cards(SecondCard).Suit = Suits.Spades Then
-                TheCard = GethighestCardHandSuit(Who, StartSuit)
+                TheCard = GetHighestCardHandSuit(Who, StartSuit)
                 If TheCard > 0 Then
                     CardThirdFound(Who, TheCard)
                     Exit Sub
@@ -522,7 +522,7 @@ Partial Public Class Table
             End If
         Else
             ' only played to second player in entire game
-            TheCard = GethighestCardHand(Who)
+            TheCard = GetHighestCardHand(Who)
             ' Void in the led suit, so the highest card is discarded.
             If TheCard > 0 Then
                 CardThirdFound(Who, TheCard)
@@ -776,7 +776,7 @@ Partial Public Class Table
                 ' If the partner is still nil, the highest card is shed. Otherwise the lowest card
                 ' is played, then FailSafe is tried.
                 If BidMade(partner) = 0 And Tricks(partner) = 0 Then 'partner playing nil
-                    TheCard = GethighestCardHand(Who)
+                    TheCard = GetHighestCardHand(Who)
                     If TheCard > 0 Then
                         CardThirdFound(Who, TheCard)
                         Exit Sub
@@ -826,7 +826,7 @@ Partial Public Class Table
                 Cards(ThirdCard).Suit = Suits.Spades) Then
                 ' A suit other than spades was led and the second or third card is a spade, so a
                 ' card of the led suit cannot win and the highest of that suit is shed.
-                TheCard = GethighestCardHandSuit(Who, StartSuit)
+                TheCard = GetHighestCardHandSuit(Who, StartSuit)
                 If TheCard > 0 Then
                     CardFourFound(Who, TheCard)
                     Exit Sub
@@ -843,7 +843,7 @@ Partial Public Class Table
             Next
         Else
             ' Void in the led suit, so the highest card is discarded.
-            TheCard = GethighestCardHand(Who)
+            TheCard = GetHighestCardHand(Who)
             If TheCard > 0 Then
                 CardFourFound(Who, TheCard)
                 Exit Sub

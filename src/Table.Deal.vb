@@ -70,11 +70,10 @@ Partial Public Class Table
     ''' StartSuit. Otherwise South must follow StartSuit if holding any card of it, and may play
     ''' anything when void.
     ''' </summary>
-    Private Function Validate_PlayerCard(ByVal TheIndex As Integer, ByVal startCard As Integer, ByVal lastCard As Integer) As Boolean
+    Private Function Validate_PlayerCard(ByVal TheIndex As Integer) As Boolean
         Validate_PlayerCard = False
         If PlayingFirst = Players.South Then
             Validate_PlayerCard = True
-            startCard = TheIndex
             StartSuit = Cards(TheIndex).Suit
         Else
             If HasStartSuit(Players.South) Then
@@ -84,7 +83,7 @@ Partial Public Class Table
             End If
         End If
     End Function
-    Private Sub card_click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Card_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         Dim pics As Integer = 0
         ' Each card picture's Tag holds its index, 1 to 52, shared by Cds and Cards.
         pics = CShort(sender.Tag)
@@ -99,7 +98,7 @@ Partial Public Class Table
         ElseIf Not GameStarted Then
             Exit Sub
         Else
-            If Validate_PlayerCard(pics, StartCard, LastCard) Then
+            If Validate_PlayerCard(pics) Then
                 CardValidated = True
                 ' The turn ends here, so a second card clicked while this one moves is ignored.
                 PlayersTurn = False
@@ -222,7 +221,6 @@ Partial Public Class Table
         CardPlayed = False
         CardValidated = False
 
-        FourthSuit = Suits.NoSuit
         LastCard = 0
         FourthSuit = Suits.NoSuit
         PlayingFirst = Players.NoPlayer
@@ -231,7 +229,6 @@ Partial Public Class Table
         PlayingFourth = Players.NoPlayer
 
         PlayerHasBid = False
-        StartSuit = Suits.NoSuit
         StartCard = 0
         StartSuit = Suits.NoSuit
         SecondCard = 0
@@ -441,28 +438,28 @@ Partial Public Class Table
         ' The first card goes to the seat after the dealer and the dealer gets the last one.
         ' Thirteen passes of four calls deal all 52 cards.
         If Dealer = Players.East Then
-            For counter = 1 To 13 Step 1
+            For counter = 1 To 13
                 DealcardS()
                 DealcardW()
                 DealcardN()
                 DealcardE()
             Next
         ElseIf Dealer = Players.South Then
-            For counter = 1 To 13 Step 1
+            For counter = 1 To 13
                 DealcardW()
                 DealcardN()
                 DealcardE()
                 DealcardS()
             Next
         ElseIf Dealer = Players.West Then
-            For counter = 1 To 13 Step 1
+            For counter = 1 To 13
                 DealcardN()
                 DealcardE()
                 DealcardS()
                 DealcardW()
             Next
         ElseIf Dealer = Players.North Then
-            For counter = 1 To 13 Step 1
+            For counter = 1 To 13
                 DealcardE()
                 DealcardS()
                 DealcardW()

@@ -428,7 +428,7 @@ Partial Public Class Table
     Private Sub PlayCard(ByVal Who As Players, ByVal TheIndex As Integer)
         ' Table moves use a fixed 400 ms pause. The speed from settings is restored at the
         ' end.
-        DelayMs = 400
+        DelayMS = 400
         Cds(TheIndex).Image = Cards(TheIndex).CardImage
         ' The card is marked played and taken out of the hand before the seat's Sort call
         ' below.
@@ -468,7 +468,7 @@ Partial Public Class Table
             UpdateStatus(My.Settings.Ename & " played " & Cards(TheIndex).DisplayName, 1)
             SortEast()
         End If
-        DelayMs = My.Settings.Speed
+        DelayMS = My.Settings.Speed
 
     End Sub
 End Class

@@ -147,14 +147,14 @@ Public Class RuleTests
         Assert.Equal(0, GetLowestCardHand(Players.West))
         Give(Players.West, 38, 28, 1, 50, 36)
         Assert.Equal(1, GetLowestCardHand(Players.West))
-        Assert.Equal(36, GethighestCardHand(Players.West))
+        Assert.Equal(36, GetHighestCardHand(Players.West))
         Assert.Equal(1, PlaySoleCardSuit(Players.West))
         Give(Players.West, 5)
         Assert.Equal(0, PlaySoleCardSuit(Players.West))
         Give(Players.West, 13)
         Assert.Equal(13, PlaySoleCardSuit(Players.West))
-        Assert.Equal({1, 5}, {LowestCardSuit(Players.West, Suits.Diamonds), GethighestCardHandSuit(Players.West, Suits.Diamonds)})
-        Assert.Equal(0, GethighestCardHandSuit(Players.East, Suits.Clubs))
+        Assert.Equal({1, 5}, {LowestCardSuit(Players.West, Suits.Diamonds), GetHighestCardHandSuit(Players.West, Suits.Diamonds)})
+        Assert.Equal(0, GetHighestCardHandSuit(Players.East, Suits.Clubs))
 
         ' A lone spade is not a sole card to lead.
         ClearHands()
@@ -165,7 +165,7 @@ Public Class RuleTests
         ClearHands()
         Give(Players.North, 51, 40)
         Assert.Equal(40, GetLowestCardHand(Players.North))
-        Assert.Equal(51, GethighestCardHand(Players.North))
+        Assert.Equal(51, GetHighestCardHand(Players.North))
         Assert.Equal(40, FailSafe(Players.North))
         Assert.Equal(0, FailSafe(Players.East))
 
