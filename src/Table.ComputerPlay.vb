@@ -21,21 +21,21 @@ Partial Public Class Table
         Else
             ' Each spade from 52 down to 47 is led only when every higher index in that run is
             ' already played; for example, 50 needs 52 and 51 gone. 52 needs no condition.
-            If Cards(52).Position = Who Then 'ace of spades
+            If Cards(52).Position = Who Then 'big joker
                 TheCard = 52
                 If TheCard > 0 Then
                     CardFirstCardFound(Who, TheCard)
                     Exit Sub
                 End If
             End If
-            If Cards(51).Position = Who And Cards(52).CardPlayed Then ' king of spades
+            If Cards(51).Position = Who And Cards(52).CardPlayed Then ' little joker
                 TheCard = 51
                 If TheCard > 0 Then
                     CardFirstCardFound(Who, TheCard)
                     Exit Sub
                 End If
             End If
-            If Cards(50).Position = Who Then ' queen of spades
+            If Cards(50).Position = Who Then ' ace of spades
                 If Cards(52).CardPlayed And Cards(51).CardPlayed Then
                     TheCard = 50
                     If TheCard > 0 Then
@@ -44,7 +44,7 @@ Partial Public Class Table
                     End If
                 End If
             End If
-            If Cards(49).Position = Who Then 'jack of spades
+            If Cards(49).Position = Who Then 'king of spades
                 If Cards(52).CardPlayed And Cards(51).CardPlayed And Cards(50).CardPlayed Then
                     TheCard = 49
                     If TheCard > 0 Then
@@ -53,7 +53,7 @@ Partial Public Class Table
                     End If
                 End If
             End If
-            If Cards(48).Position = Who Then 'ten of spades
+            If Cards(48).Position = Who Then 'queen of spades
                 If Cards(52).CardPlayed And Cards(51).CardPlayed And Cards(50).CardPlayed _
                     And Cards(49).CardPlayed Then
                     TheCard = 48
@@ -63,7 +63,7 @@ Partial Public Class Table
                     End If
                 End If
             End If
-            If Cards(47).Position = Who Then 'nine of spades
+            If Cards(47).Position = Who Then 'jack of spades
                 If Cards(52).CardPlayed And Cards(51).CardPlayed And Cards(50).CardPlayed _
                     And Cards(49).CardPlayed And Cards(48).CardPlayed Then
                     TheCard = 47
@@ -630,7 +630,7 @@ Partial Public Class Table
         ' if the second player is taken the main suit, so the main try-to-win is to get and play this card, any of
         ' them, to reduce the cards of rivals
         ' to decide if trying to win this hand and playing second or trying not to win it, is made calling
-        ' function GetWinningCard()
+        ' function GetCardWinning()
         ' then is decided if playing the highest rank or trying to sacrifice it
         WinningPlayer = GetCardWinning()
         ' only one player is forcing that the second player push this player
