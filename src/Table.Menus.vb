@@ -146,8 +146,6 @@ Partial Public Class Table
                 End
             Case MsgBoxResult.No
                 e.Cancel = True
-            Case Else
-
         End Select
     End Sub
 

@@ -30,7 +30,6 @@ Partial Public Class Table
             If CardNum > 0 Then
                 CardFourFound(Who, CardNum)
                 Exit Sub
-            Else
             End If
             Exit Sub
         End If
@@ -146,7 +145,6 @@ Partial Public Class Table
                 If CardNum > 0 Then
                     CardFourFound(Who, CardNum)
                     Exit Sub
-                Else
                 End If
                 ' Reached only if no start-suit card was found even though HasStartSuit
                 ' returned True.
@@ -154,7 +152,6 @@ Partial Public Class Table
                 If CardNum > 0 Then
                     CardFourFound(Who, CardNum)
                     Exit Sub
-                Else
                 End If
             End If 'partner not winning
         Else 'does not have start suit?
@@ -240,7 +237,6 @@ Partial Public Class Table
             If CardNum > 0 Then
                 CardFourFound(Who, CardNum)
                 Exit Sub
-            Else
             End If
         End If
 
