@@ -139,10 +139,14 @@ Partial Public Class Table
 
     Private Sub Table_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Yes ends the application outright, and No cancels the close so the table stays open.
+        ' Raised by Application.Exit, which holds the open forms' lock, End would wait for ever on
+        ' the finalizer of an undisposed form that needs that lock, so the End after the caller's
+        ' Application.Exit ends it.
         Select Case MsgBox("Do you really want to leave even if you are in the middle of a game?", MsgBoxStyle.Question + MsgBoxStyle.YesNo, "Confirm")
             Case MsgBoxResult.Yes
                 Me.Dispose()
                 Application.Exit()
+                If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
                 End
             Case MsgBoxResult.No
                 e.Cancel = True

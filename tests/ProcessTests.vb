@@ -4,9 +4,9 @@
 ''' </summary>
 Public Class ProcessTests
 
-    Private Shared Function Command(ByVal Seconds As Integer, ByVal Args As String) As Boolean
+    Private Shared Function Command(ByVal Seconds As Integer, ByVal Args As String, Optional ByRef Output As String = "") As Boolean
         Using Tool As Process = Process.Start(New ProcessStartInfo("timeout", Seconds & " xdotool " & Args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Tool.StandardOutput.ReadToEnd()
+            Output = Tool.StandardOutput.ReadToEnd()
             Tool.WaitForExit()
             Return Tool.ExitCode = 0
         End Using
@@ -73,6 +73,26 @@ Public Class ProcessTests
         RunProgram(Sub(Game)
                        AtDialog("Joker Spades - Unregistered Version", "Return")
                        PlayMenu(ExitGame)
+                       AnswerYesUntilItEnds(Game)
+                   End Sub)
+    End Sub
+
+    ' No (Tab, Return) on the first Confirm: Application.Exit then asks again in a new box, and
+    ' Yes there must end the program.
+    <Fact>
+    Public Sub ExitWithNoGameNoThenYesEndsTheProgram()
+        RunProgram(Sub(Game)
+                       AtDialog("Joker Spades - Unregistered Version", "Return")
+                       PlayMenu(ExitGame)
+                       Dim First As String = "", Second As String = ""
+                       Assert.True(Command(60, Search("Confirm").Replace("search", "search --sync"), First), "No window Confirm")
+                       For Tries As Integer = 1 To 5
+                           Threading.Thread.Sleep(500)
+                           Command(10, "key Tab Return")
+                           Threading.Thread.Sleep(500)
+                           If Command(10, Search("Confirm"), Second) AndAlso Second <> First Then Exit For
+                       Next
+                       Assert.True(Second <> "" And Second <> First, "No second Confirm")
                        AnswerYesUntilItEnds(Game)
                    End Sub)
     End Sub
