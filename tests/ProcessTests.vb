@@ -16,15 +16,16 @@ Public Class ProcessTests
         Return "search --onlyvisible --name ""^" & Title & "$"""
     End Function
 
-    ' Waits for the dialog of that title and presses the keys until it has gone, giving it the
-    ' keyboard if the first press went elsewhere.
+    ' Waits for the dialog of that title and presses the keys until that window has gone (a new
+    ' one of the same title may follow), giving it the keyboard if the first press went elsewhere.
     Private Shared Sub AtDialog(ByVal Title As String, ByVal Keys As String)
-        Assert.True(Command(60, Search(Title).Replace("search", "search --sync")), "No window " & Title)
+        Dim Window As String = "", Now As String = ""
+        Assert.True(Command(60, Search(Title).Replace("search", "search --sync"), Window), "No window " & Title)
         For Tries As Integer = 1 To 5
             Threading.Thread.Sleep(500)
             Command(10, "key " & Keys)
             Threading.Thread.Sleep(500)
-            If Not Command(10, Search(Title)) Then Return
+            If Not Command(10, Search(Title), Now) OrElse Now <> Window Then Return
             Command(10, Search(Title) & " windowfocus %1")
         Next
         Assert.Fail(Title & " did not close")
@@ -84,15 +85,8 @@ Public Class ProcessTests
         RunProgram(Sub(Game)
                        AtDialog("Joker Spades - Unregistered Version", "Return")
                        PlayMenu(ExitGame)
-                       Dim First As String = "", Second As String = ""
-                       Assert.True(Command(60, Search("Confirm").Replace("search", "search --sync"), First), "No window Confirm")
-                       For Tries As Integer = 1 To 5
-                           Threading.Thread.Sleep(500)
-                           Command(10, "key Tab Return")
-                           Threading.Thread.Sleep(500)
-                           If Command(10, Search("Confirm"), Second) AndAlso Second <> First Then Exit For
-                       Next
-                       Assert.True(Second <> "" And Second <> First, "No second Confirm")
+                       AtDialog("Confirm", "Tab Return")
+                       Assert.True(Command(10, Search("Confirm").Replace("search", "search --sync")), "No second Confirm")
                        AnswerYesUntilItEnds(Game)
                    End Sub)
     End Sub
